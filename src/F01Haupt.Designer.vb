@@ -91,7 +91,6 @@ Partial Class F01Haupt
         'SerialPort1
         '
         Me.SerialPort1.PortName = "COM6"
-        Me.SerialPort1.ReceivedBytesThreshold = 40
         '
         'LEinheit
         '
