@@ -81,6 +81,7 @@ Partial Class Parameterliste
         Me.ParListe.Location = New System.Drawing.Point(16, 16)
         Me.ParListe.Name = "ParListe"
         Me.ParListe.ReadOnly = True
+        Me.ParListe.RowTemplate.Height = 30
         Me.ParListe.RowHeadersVisible = False
         Me.ParListe.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.ParListe.Size = New System.Drawing.Size(460, 648)
