@@ -19,6 +19,9 @@ Partial Class F04Logging
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.LStartStop = New System.Windows.Forms.Label()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Label15 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.LPath = New System.Windows.Forms.TextBox()
@@ -153,6 +156,20 @@ Partial Class F04Logging
         Me.CheckBox_Täglich.Size = New System.Drawing.Size(120, 28)
         Me.CheckBox_Täglich.Text = "daily"
         '
+        'LStartStop
+        '
+        Me.LStartStop.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.LStartStop.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold)
+        Me.LStartStop.Location = New System.Drawing.Point(560, 186)
+        Me.LStartStop.Name = "LStartStop"
+        Me.LStartStop.Size = New System.Drawing.Size(244, 64)
+        Me.LStartStop.Text = "Start logging"
+        Me.LStartStop.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Timer1
+        '
+        Me.Timer1.Interval = 1000
+        '
         'Button1
         '
         Me.Button1.Location = New System.Drawing.Point(712, 4)
@@ -168,7 +185,7 @@ Partial Class F04Logging
         Me.BackColor = System.Drawing.Color.LightBlue
         Me.ClientSize = New System.Drawing.Size(837, 310)
         Me.Controls.AddRange(New Control() {Me.Label18, Me.Label7, Me.LPath, Me.Label4, Me.TFilename1, Me.CheckBox1_TimestampVerwenden,
-            Me.Label3, Me.TSpeicherintervall, Me.Label2, Me.LStartzeit, Me.Label5, Me.LEndezeit, Me.CheckBox_Täglich, Me.Button1, Me.Label15})
+            Me.Label3, Me.TSpeicherintervall, Me.Label2, Me.LStartzeit, Me.Label5, Me.LEndezeit, Me.CheckBox_Täglich, Me.LStartStop, Me.Button1, Me.Label15})
         Me.Name = "F04Logging"
         Me.Text = "Logging"
         Me.ResumeLayout(False)
@@ -191,4 +208,6 @@ Partial Class F04Logging
     Friend WithEvents LEndezeit As Label
     Friend WithEvents CheckBox_Täglich As CheckBox
     Friend WithEvents Button1 As Button
+    Friend WithEvents LStartStop As Label
+    Friend WithEvents Timer1 As Timer
 End Class
