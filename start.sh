@@ -9,7 +9,9 @@ code=${2:-0}
 gcc -shared -fPIC -O2 -o stubs/modemlines/modemlines.so stubs/modemlines/modemlines.c -ldl
 dotnet build src/ElneTra.vbproj -nologo -v q
 dotnet build stubs/Transmitter/Transmitter.vbproj -nologo -v q
+dotnet build stubs/explorer/explorer.vbproj -nologo -v q
 export LANG=de_DE.UTF-8 MONO_IOMAP=all LD_PRELOAD=$PWD/stubs/modemlines/modemlines.so
+export PATH=$PWD/stubs/explorer:$PATH
 
 socat PTY,link=/dev/ttyS80,raw,echo=0 PTY,link=/dev/ttyS81,raw,echo=0 &
 link=$!

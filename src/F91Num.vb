@@ -210,6 +210,8 @@ Public Class F91Num
             M15EmpfangAuswerten_UUU.ETNeuerWert_EnterPressed_UUU(b)
         ElseIf M99GV.Gerätekennzeichen1 = "D" Then
             M10EmpfangAuswerten_DDD.ETNeuerWert_EnterPressed_DDD(b)
+        ElseIf M99GV.Gerätekennzeichen1 = "E" Then
+            M13EmpfangAuswerten_EEE.ETNeuerWert_EnterPressed_EEE()
         ElseIf M99GV.Gerätekennzeichen1 = "T" Then
             M14EmpfangAuswerten_TTT.ETNeuerWert_EnterPressed_TTT(b)
         ElseIf M99GV.Gerätekennzeichen1 = "A" Then

@@ -217,7 +217,7 @@ Module M13EmpfangAuswerten_EEE
         Dim Al_up_down As Long
         Dim Wert_long As Double
         Try
-            Wert_long = F91Num.ETNeuerWert.Text
+            Wert_long = F91Num.TLNeuerWert.Text
         Catch
             Wert_long = 0
         End Try

@@ -165,9 +165,9 @@ Module M10EmpfangAuswerten_DDD
 
             Case 7
 
-                ' After trimming, the jumper word must hold at least 16 characters or Substring
-                ' throws. Character 14 selects 4-20 or 0-20 mA, 13 ppm or log display, 11 the
-                ' alarm state and 9 the EMF display.
+                ' After trimming, the jumper word must hold at least 15 characters or Substring
+                ' throws. Character 14 selects 4-20 or 0-20 mA, 13 ppm or log display, 8 whether
+                ' the alarm is enabled, 11 the alarm state and 9 the EMF display.
                 JumperGelesen = Wert_string.Trim
 
 
@@ -186,7 +186,7 @@ Module M10EmpfangAuswerten_DDD
                     AnzeigeInPPm = False
                 End If
 
-                If JumperGelesen.Substring(8, 8) = "0" Then
+                If JumperGelesen.Substring(8, 1) = "0" Then
                     F01Haupt.LabelAlarmLimit.Text = "Alarm O2 disabled"
                     F01Haupt.LLedAlarmLimit.ForeColor = Color.LightGray
                 Else
