@@ -119,7 +119,9 @@ Public Class F01Haupt
             receivedData = datasets(datasets.Length - 1)
             Array.Resize(datasets, datasets.Length - 1)
         Else
+            ' The split leaves an empty string after the last CRLF; it is no record.
             receivedData = String.Empty
+            Array.Resize(datasets, datasets.Length - 1)
         End If
 
         ' Only records of exactly 53 characters are decoded. Characters 1-3 are the slot index

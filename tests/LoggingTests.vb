@@ -14,11 +14,7 @@ Public Class LoggingTests
     End Sub
 
     Private Sub Wait(seconds As Double)
-        Dim until = Now.AddSeconds(seconds)
-        While Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        UserInput.WaitFor(Function() False, seconds)
     End Sub
 
     ''' <summary>A short run writes the readings the program holds, a line each interval, into the named file.</summary>

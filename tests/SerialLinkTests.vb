@@ -1,22 +1,31 @@
 Public Class SerialLinkTests
-    ''' <summary>Connect and receive: a record written at the far end of the link reaches the main form through Timer1.</summary>
+    ''' <summary>Connect and receive: records from the far end of the link reach the main form through Timer1, a record split between two reads once.</summary>
     Public Sub RecordFromTheTransmitterReachesTheMainForm()
         M10EmpfangAuswerten_DDD.AnzeigeInPPm = True
-        F01Haupt.LAktComPort.Text = "/dev/ttyS90"
-        F01Haupt.Call_ComPortÖffnen()
+        Dim transmitter = Link.Connect()
         Check.IsTrue(F01Haupt.SerialPort1.IsOpen, "port opened")
-        Using transmitter As New IO.Ports.SerialPort("/dev/ttyS91", 9600)
-            transmitter.Open()
-            transmitter.Write(">000z" & "O2 reading".PadRight(20) & "0" & "42.5".PadRight(20) & "PD00  <" & vbCrLf)
-            Dim until = Now.AddSeconds(5)
-            While F01Haupt.Lppm.Text <> "42,5" AndAlso Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            End While
-        End Using
-        F01Haupt.Call_ComPortÖffnen()
-        Check.Equal("42,5", F01Haupt.Lppm.Text)
-        Check.Equal("ppm", F01Haupt.LEinheit.Text)
+        Check.Equal("disconnect", F01Haupt.ComPortÖffnen.Text)
+        Dim record = Link.Record(0, "O2 reading", "42.4", "P", "D", 0)
+        Dim ok = CInt(F99AppStatus.L_DSLänge_OK.Text)
+        transmitter.Write(record.Substring(0, 30))
+        UserInput.WaitFor(Function() False, 0.4)
+        transmitter.Write(record.Substring(30) & vbCrLf)
+        Check.IsTrue(UserInput.WaitFor(Function() F01Haupt.Lppm.Text = "42,4", 3), "reading shown, was " & F01Haupt.Lppm.Text)
+        Check.Equal(ok + 1, CInt(F99AppStatus.L_DSLänge_OK.Text))
+
+        ' Records of another length than 53 are counted as faults.
+        transmitter.Write(record.Substring(0, 50) & vbCrLf)
+        Check.IsTrue(UserInput.WaitFor(Function() F99AppStatus.LFehlerstatus.Text = "Datensatzlänge zu kurz 50", 3), "short record")
+        transmitter.Write(record & "xx" & vbCrLf)
+        Check.IsTrue(UserInput.WaitFor(Function() F99AppStatus.LFehlerstatus.Text = "Datensatzlänge zu lang 55", 3), "long record")
+        Check.Equal(ok + 1, CInt(F99AppStatus.L_DSLänge_OK.Text))
+
+        ' A command the program sends reaches the transmitter.
+        M99GV.ZugriffsLevel = 1
+        F01Haupt.SendeBefehl("T012T", 42)
+        Check.IsTrue(UserInput.WaitFor(Function() transmitter.BytesToRead >= 18, 3), "frame at the transmitter")
+        Check.Equal("T012T000000042" & vbLf, transmitter.ReadExisting().Substring(3))
+        Link.Disconnect(transmitter)
         Check.Equal("connect", F01Haupt.ComPortÖffnen.Text)
     End Sub
 End Class
