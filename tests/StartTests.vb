@@ -3,6 +3,7 @@ Public Class StartTests
 
     ''' <summary>Start: the main form takes its settings from F01Haupt.Ini and writes them back on closing.</summary>
     Public Sub SettingsComeFromTheIniAndAreWrittenBackOnClose()
+        F01Haupt.Close()
         File.WriteAllLines(ini, {"ComPort=/dev/ttyS80", "Ymax_ppm=5000", "Ymin_log=-7", "X_intervall=3",
                                  "Path=/tmp", "Filename=Ofen", "UseTimestamp=False", "Speicherintervall=4",
                                  "LStartzeit=08:00:00", "CheckBox_Täglich=True"})

@@ -44,6 +44,7 @@ Module Check
     ''' <summary>Closes the next dialog that the code under test opens modally (MsgBox, ShowDialog) and returns its text.</summary>
     Function ClosingDialog(action As Action) As String
         Dim caught As String = Nothing
+        Dim closed As Form = Nothing
         Dim outer = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -52,10 +53,13 @@ Module Check
                                caught = f.Text & "|" & String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text))
                                t.Stop()
                                f.Close()
+                               closed = f
                            End Sub
         t.Start()
         action()
         t.Stop()
+        ' Disposed now: Mono's finalizer of a message box whose owner is gone fails at exit.
+        If closed IsNot Nothing Then closed.Dispose()
         Return caught
     End Function
 End Module
