@@ -11,7 +11,6 @@ Public Class F04Logging
     ''' <summary>0 stopped, 1 waiting for the start time, 2 writing.</summary>
     Public StatusLogging As Integer
     Public DateinameMitPfad As String
-    Private läuft As Boolean = False
     Private Sekunden_BisZumSchreiben As Integer
     Private Speicherintervall As Integer
     Private RecNr As Integer
@@ -41,7 +40,7 @@ Public Class F04Logging
     End Sub
 
     Private Sub LStartStop_Click(sender As Object, e As EventArgs) Handles LStartStop.Click
-        If läuft Then
+        If StatusLogging <> 0 Then
             Call_LoggingBeenden()
             Exit Sub
         End If
@@ -56,7 +55,6 @@ Public Class F04Logging
             Startzeitpunkt = Call_NächsterZeitpunkt(LStartzeit.Text, Date.Now)
         End If
         Call_EndezeitpunktSetzen()
-        läuft = True
         StatusLogging = 1
         LStartStop.Text = "Stop logging"
         F01Haupt.LLogging.BackColor = Color.LimeGreen
@@ -127,7 +125,6 @@ Public Class F04Logging
 
     Private Sub Call_LoggingBeenden()
         Timer1.Enabled = False
-        läuft = False
         StatusLogging = 0
         LStartStop.Text = "Start logging"
         F01Haupt.LLogging.BackColor = M99GV.LoggingGrundstellungsfarbe
