@@ -1,12 +1,13 @@
-/* Stand-in for a serial port's modem lines and driver on a pseudo-terminal, loaded with
- * LD_PRELOAD (Mono's SerialPort on a socat pair):
+/* Stand-in for a serial port's modem lines and driver, loaded with LD_PRELOAD (Mono's SerialPort
+ * on a socat pair or a serial port):
  * - a pseudo-terminal has no modem lines (DTR, RTS, CTS...), and SerialPort.Open fails when it
  *   reads or sets them: those requests are answered with success where the real call fails with
  *   ENOTTY;
  * - SerialPort.ReadExisting waits in poll() until data comes when none is there, where a serial
- *   driver on Windows answers at once with nothing: a poll without time limit for input on such a
- *   pseudo-terminal returns at once, so that a read of nothing returns nothing and a read of
- *   something waits in read() as it would have waited in poll(). */
+ *   driver on Windows answers at once with nothing: a poll without time limit for input on any
+ *   terminal device (isatty), a pseudo-terminal or a real serial port, returns at once, so that a
+ *   read of nothing returns nothing and a read of something waits in read() as it would have
+ *   waited in poll(). */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <errno.h>
@@ -16,14 +17,6 @@
 #include <unistd.h>
 
 static int (*real_ioctl)(int, unsigned long, ...);
-
-static int no_modem_lines(int fd)
-{
-    int bits;
-    if (!real_ioctl)
-        real_ioctl = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
-    return isatty(fd) && real_ioctl(fd, TIOCMGET, &bits) == -1 && errno == ENOTTY;
-}
 
 int ioctl(int fd, unsigned long request, ...)
 {
@@ -49,7 +42,7 @@ int poll(struct pollfd *fds, nfds_t nfds, int timeout)
     if (!real_poll)
         real_poll = (int (*)(struct pollfd *, nfds_t, int))dlsym(RTLD_NEXT, "poll");
     int saved = errno;
-    if (nfds == 1 && timeout < 0 && fds[0].events == POLLIN && no_modem_lines(fds[0].fd)) {
+    if (nfds == 1 && timeout < 0 && fds[0].events == POLLIN && isatty(fds[0].fd)) {
         errno = saved;
         fds[0].revents = POLLIN;
         return 1;
