@@ -2,7 +2,9 @@
 ' ElneTra reads one. Once a second it sends a packet of 53-character records, CR LF after each:
 ' row 0 the gas reading (it changes over time), row 1 parameter 95 (the selected group), then the
 ' parameters of that group from parameters.csv. Every frame the program sends is printed;
-' commands that carry a parameter number set that parameter, and 95 selects the group.
+' commands that carry a parameter number set that parameter, and 95 selects the group. The value of
+' an nnxnn command (P) is divided by the parameter's scale column; that of the other forms (nnDnn,
+' nnunn, AnnnA, TnnnT, BnnnB) by 1000 where the parameter's format is D, else by 1.
 ' Arguments: device letter (P), device code 2 (0), port (/dev/ttyS81).
 Imports System.Globalization
 Imports System.IO
@@ -90,6 +92,7 @@ Module Transmitter
         Dim command = frame.Substring(3, 5)
         Dim number As Integer
         Dim value As Long
+        Dim scaled = command(2) = "x"c
         If Char.IsLetter(command(0)) AndAlso command(0) = command(4) AndAlso Integer.TryParse(command.Substring(1, 3), number) Then
         ElseIf Char.IsLetter(command(2)) AndAlso command.Substring(0, 2) = command.Substring(3, 2) AndAlso Integer.TryParse(command.Substring(0, 2), number) Then
         Else
@@ -101,7 +104,8 @@ Module Transmitter
             Return
         End If
         For Each p In parameters.Where(Function(x) x.Number = number AndAlso x.Format <> "S")
-            p.Value = (value / p.Scale).ToString(If(p.Format = "D", "0.000", "0"), CultureInfo.InvariantCulture)
+            Dim scale = If(scaled, p.Scale, If(p.Format = "D", 1000, 1))
+            p.Value = (value / scale).ToString(If(p.Format = "D", "0.000", "0"), CultureInfo.InvariantCulture)
         Next
     End Sub
 End Module
