@@ -104,7 +104,8 @@ Module M17EmpfangAuswerten_AAA
 
                 ' The jumper reply is read by character position: 14 picks 4-20mA or 0-20mA, 13
                 ' the ppm display, 8 whether the alarm is enabled, 11 its state and 9 the mV
-                ' display. A reply shorter than 15 characters throws ArgumentOutOfRangeException.
+                ' display. A reply shorter than 15 characters leaves the flags as they are.
+                If JumperGelesen.Length < 15 Then Exit Select
                 If JumperGelesen.Substring(14, 1) = "1" Then F01Haupt.L0_20mA.Text = "4-20mA" Else F01Haupt.L0_20mA.Text = "0-20mA"
                 If JumperGelesen.Substring(13, 1) = "1" Then AnzeigeInPPm = True Else AnzeigeInPPm = False
                 If JumperGelesen.Substring(8, 1) = "0" Then
@@ -306,8 +307,8 @@ Module M13EmpfangAuswerten_EEE
             Case 7 'Beim Index=7 (= SendeJumperLesen_A00A) werden die Positionen der Jumper auf der Leitplatte zurückgemeldet (alle Jumper)
                 JumperGelesen = Wert_string.Trim 'NEU: M4
 
-                ' Same positions as in the A variant: the reply must hold at least 15 characters,
-                ' or Substring throws ArgumentOutOfRangeException.
+                ' Same positions as in the A variant; a shorter reply leaves the flags as they are.
+                If JumperGelesen.Length < 15 Then Exit Select
                 If JumperGelesen.Substring(14, 1) = "1" Then F01Haupt.L0_20mA.Text = "4-20mA" Else F01Haupt.L0_20mA.Text = "0-20mA"
                 If JumperGelesen.Substring(13, 1) = "1" Then AnzeigeInPPm = True Else AnzeigeInPPm = False
                 If JumperGelesen.Substring(8, 1) = "0" Then

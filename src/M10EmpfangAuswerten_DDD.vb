@@ -165,10 +165,11 @@ Module M10EmpfangAuswerten_DDD
 
             Case 7
 
-                ' After trimming, the jumper word must hold at least 15 characters or Substring
-                ' throws. Character 14 selects 4-20 or 0-20 mA, 13 ppm or log display, 8 whether
+                ' A jumper word shorter than 15 characters after trimming leaves the flags as they
+                ' are. Character 14 selects 4-20 or 0-20 mA, 13 ppm or log display, 8 whether
                 ' the alarm is enabled, 11 the alarm state and 9 the EMF display.
                 JumperGelesen = Wert_string.Trim
+                If JumperGelesen.Length < 15 Then Exit Select
 
 
 

@@ -84,6 +84,9 @@ Module M12EmpfangAuswerten_PPP
 
             Case 7
                 JumperGelesen = Wert_string.Trim
+                ' A reply shorter than 15 characters, such as the 8-character form, leaves the flags
+                ' as they are.
+                If JumperGelesen.Length < 15 Then Exit Select
 
                 'Bit 14: 4-20mA / 0-20mA
                 If JumperGelesen.Substring(14, 1) = "1" Then

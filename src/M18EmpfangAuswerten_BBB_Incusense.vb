@@ -161,9 +161,10 @@ Module M18EmpfangAuswerten_BBB_Incusense
 
             Case 7 ' Jumper Zustand
 
-                ' The trimmed string must be at least 15 characters long, or Substring throws
-                ' ArgumentOutOfRangeException. Positions 14, 13 and 9 are zero-based.
+                ' A trimmed string shorter than 15 characters leaves the flags as they are.
+                ' Positions 14, 13 and 9 are zero-based.
                 JumperGelesen = Wert_string.Trim
+                If JumperGelesen.Length < 15 Then Exit Select
                 ' Flagauswerten
                 ' Analogausgang 0-20 mA
                 If JumperGelesen.Substring(14, 1) = "1" Then

@@ -53,6 +53,11 @@ Public Class ReceiveTests
         Check.Equal(True, M99GV.Flag_EMK_Anzeigen)
         Receive(7, "0000000000000110", "P", "S")
         Check.Equal("Alarm O2 disabled", F01Haupt.LabelAlarmLimit.Text)
+        ' A reply shorter than 15 characters, such as the 8-character form, leaves the flags as they are.
+        For Each letter In {"A", "E", "D", "B", "P"}
+            Receive(7, "00000000", letter, "S")
+        Next
+        Check.Equal("4-20mA", F01Haupt.L0_20mA.Text)
     End Sub
 
     ''' <summary>A D device's jumper word: position 8 = "0" disables the alarm; 15 characters are enough.</summary>
