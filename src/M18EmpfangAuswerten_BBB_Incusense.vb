@@ -276,11 +276,11 @@ Module M18EmpfangAuswerten_BBB_Incusense
 
         ' Anzeige "resetten" um Platz für Anzeige Limit 1 oder 2 zu füllen
         F01Haupt.LabelAlarmLimit.Text = "Alarm CO2 disabled"
-        ' These resets run after every call. The LOut2 text written under index 11 is replaced by
-        ' " -     " before the call returns.
+        ' These resets run after every call, LOut2's only with index 0, which starts every packet,
+        ' so the LOut2 text written under index 11 stays until the next packet.
         F01Haupt.LLedAlarmLimit.ForeColor = Drawing.Color.LightGray
         F01Haupt.LOut1.Text = " -     "
-        F01Haupt.LOut2.Text = " -     "
+        If index = 0 Then F01Haupt.LOut2.Text = " -     "
 
 
     End Sub

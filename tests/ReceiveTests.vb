@@ -68,13 +68,17 @@ Public Class ReceiveTests
         Check.Equal("Alarm limit (on)", F01Haupt.LabelAlarmLimit.Text)
     End Sub
 
-    ''' <summary>A B device switches the main form to CO2; another letter switches it back.</summary>
+    ''' <summary>A B device switches the main form to CO2 and shows output 2 until the next packet; another letter switches it back.</summary>
     Public Sub BDeviceShowsCO2()
         If Not F01Haupt.Visible Then F01Haupt.Show()
         Receive(0, "400", "B")
         Check.Equal("CO", F01Haupt.Label2_O2.Text)
         Check.Equal("CO2 ppm", F01Haupt.LGraph_Y1Achse_einheit.Text)
         Check.Equal(False, F01Haupt.LGrenzwertRelais.Visible)
+        Receive(11, "4.0", "B")
+        Check.Equal("4,0 mA     Value", F01Haupt.LOut2.Text)
+        Receive(0, "400", "B")
+        Check.Equal(" -     ", F01Haupt.LOut2.Text)
         Receive(0, "400", "P")
         Check.Equal("O", F01Haupt.Label2_O2.Text)
         Check.Equal(True, F01Haupt.LGrenzwertRelais.Visible)
