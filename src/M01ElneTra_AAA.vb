@@ -181,10 +181,15 @@ Module M17EmpfangAuswerten_AAA
         Dim Al_up_down As Long
         Dim Wert_long As Double
         Try
-            ' Text that can't convert to Double, empty text included, is sent as 0. The conversion
-            ' follows the current culture's decimal separator.
-            Wert_long = F91Num.ETNeuerWert.Text
+            ' Text that can't convert to Double, empty text included, is refused for the "L" and
+            ' "D" formats, which send it. The conversion follows the current culture's decimal
+            ' separator.
+            Wert_long = F91Num.TLNeuerWert.Text
         Catch
+            If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Or M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
+                MsgBox("Invalid value >" & F91Num.TLNeuerWert.Text & "<", , "Error")
+                Exit Sub
+            End If
             Wert_long = 0
         End Try
         Dim Index As String
@@ -220,6 +225,10 @@ Module M13EmpfangAuswerten_EEE
         Try
             Wert_long = F91Num.TLNeuerWert.Text
         Catch
+            If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Or M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
+                MsgBox("Invalid value >" & F91Num.TLNeuerWert.Text & "<", , "Error")
+                Exit Sub
+            End If
             Wert_long = 0
         End Try
         Dim Index As String

@@ -296,10 +296,14 @@ Module M18EmpfangAuswerten_BBB_Incusense
         Dim Wert As Double
         Dim Befehlskennung As String
         Try
-            ' Text that cannot be converted is sent as 0 in the "L" and "D" branches.
-            Wert = F91Num.ETNeuerWert.Text
+            ' Text that cannot be converted is refused in the "L" and "D" branches.
+            Wert = F91Num.TLNeuerWert.Text
 
         Catch
+            If FormatkennzeichnenDesBearbeitetenWertes = "L" Or FormatkennzeichnenDesBearbeitetenWertes = "D" Then
+                MsgBox("Invalid value >" & F91Num.TLNeuerWert.Text & "<", , "Error")
+                Exit Sub
+            End If
             Wert = 0.0
         End Try
         ' Example: index 7 gives "07D07". An index of 100 or more yields three digits on each

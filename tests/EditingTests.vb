@@ -20,9 +20,15 @@ Public Class EditingTests
         Check.Equal("B007B-00001250" & vbLf, Edit("B", 7, "D"c, "-1,25"))
     End Sub
 
-    ''' <summary>An E device's edit goes through M13's routine with the number entered: "1,25" for parameter 7 in format D.</summary>
+    ''' <summary>An E device's edit goes through M13's routine with the number entered: "1,25" for parameter 7 in format D; text that is no number is refused.</summary>
     Public Sub EDeviceEditSendsTheEnteredValue()
         Check.Equal("07D07000001250" & vbLf, Edit("E", 7, "D"c, "1,25"))
+        ' Text that is no number is refused, not sent as 0.
+        Parameterliste.TBefehlskontrolle.Text = ""
+        F91Num.Ausfüllen(7, "*Setting", "0", "D"c)
+        F91Num.TLNeuerWert.Text = "abc"
+        Check.Equal("Error|OK", Check.ClosingDialog(Sub() UserInput.Click(F91Num.ETNeuerWert)))
+        Check.Equal("", Parameterliste.TBefehlskontrolle.Text)
     End Sub
 
     ''' <summary>The group lists send command 95: the first as B095B to a B device, else T095T; the second always T095T.</summary>
