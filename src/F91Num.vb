@@ -38,7 +38,7 @@ Public Class F91Num
         n = TLNeuerWert.SelectionStart
         TLNeuerWert.Focus()
         If Z = "<" Then
-            SendKeys.Send("{BACKSPACE}")
+            SendKeys.SendWait("{BACKSPACE}")
         ElseIf Z = "<<" Then
             TLNeuerWert.Text = ""
         ElseIf Z = "." Or Z = "," Then
@@ -51,14 +51,16 @@ Public Class F91Num
             Else
                 TLNeuerWert.Text = "-" & TLNeuerWert.Text
             End If
+            TLNeuerWert.SelectionStart = TLNeuerWert.Text.Length
         Else
-            SendKeys.Send(Z)
+            SendKeys.SendWait(Z)
         End If
         On Error Resume Next
         If TLNeuerWert.Text > 1 Then
             If TLNeuerWert.Text.Substring(0, 1) = "0" Then
                 If TLNeuerWert.Text.Substring(1, 1) <> "," Then
                     TLNeuerWert.Text = TLNeuerWert.Text.Substring(1)
+                    TLNeuerWert.SelectionStart = TLNeuerWert.Text.Length
                 End If
             End If
         End If

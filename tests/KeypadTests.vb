@@ -1,5 +1,5 @@
 Public Class KeypadTests
-    ''' <summary>CLR empties the value, +/- switches the sign, and a leading zero before a digit is dropped.</summary>
+    ''' <summary>CLR empties the value, +/- switches the sign with the caret left at the end, and a leading zero before a digit is dropped.</summary>
     Public Sub ClearSignAndLeadingZero()
         F91Num.TLNeuerWert.Text = "12,5"
         F91Num.Call_TastendruckAuswerten("<<")
@@ -7,6 +7,7 @@ Public Class KeypadTests
         F91Num.TLNeuerWert.Text = "12,5"
         F91Num.Call_TastendruckAuswerten("+/-")
         Check.Equal("-12,5", F91Num.TLNeuerWert.Text)
+        Check.Equal(5, F91Num.TLNeuerWert.SelectionStart)
         F91Num.Call_TastendruckAuswerten("+/-")
         Check.Equal("12,5", F91Num.TLNeuerWert.Text)
         F91Num.TLNeuerWert.Text = "-07"
