@@ -114,7 +114,7 @@ Public Class F80EEPROM_U19SB
                     If EEPROMArrayU19(1, index) = "X" Then
                         anzahlXwerte = anzahlXwerte + 1
                     Else
-                        If EEPROMArrayU19(1, index)(0) = "*" Then
+                        If EEPROMArrayU19(1, index).StartsWith("*") Then
                             anzahlSternchenParameter = anzahlSternchenParameter + 1
                         End If
                         anzahlParameter = anzahlParameter + 1
@@ -131,8 +131,9 @@ Public Class F80EEPROM_U19SB
             End If
 
         Catch ex As Exception
-            ' Every exception from opening or writing the file lands here, not only a locked file.
-            MessageBox.Show(filePath & " is locked! (opened in Excel?)", "Data was not saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' Every exception from opening or writing the file lands here, not only a locked file,
+            ' so its own message is shown too.
+            MessageBox.Show(filePath & " is locked! (opened in Excel?)" & vbNewLine & ex.Message, "Data was not saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -235,21 +236,22 @@ Public Class F80EEPROM_U19SB
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' Static, so the count survives between ticks. It is reset only when a run completes.
         Static ParameterCount As Long = 0
-        Static SternchenIndex As Long
+        Static SternchenIndex As Long = -1
         Dim dZahl As Double
 
         Do
             ' Parameter 39 is held back during the pass and written last, from the row remembered
-            ' in SternchenIndex. After that the main timer is switched back on.
+            ' in SternchenIndex, if the file has one. After that the main timer is switched back on.
             If Index_array > 99 Then
                 IndexDesBearbeitetenWerts = 39
-                ETNeuerWert_EnterPressed_PPP(Double.Parse(EEPROMArrayU19(2, SternchenIndex)))
+                If SternchenIndex >= 0 Then ETNeuerWert_EnterPressed_PPP(Double.Parse(EEPROMArrayU19(2, SternchenIndex)))
                 Timer1.Enabled = False
                 LRestoreStatus.Text = "complete " & Index_array
                 FertigUndSchließen.Text = vbNewLine & ParameterCount & vbNewLine & " Parameter was written into the device EEPROM!"
                 FertigUndSchließen.Visible = True
                 Lok.Visible = True
                 ParameterCount = 0
+                SternchenIndex = -1
                 F01Haupt.Timer1.Enabled = True
                 Exit Sub
             End If

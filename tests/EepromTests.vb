@@ -22,8 +22,8 @@ Public Class EepromTests
 
     ''' <summary>
     ''' U19-SB: the export writes the list to a CSV named after the serial number (" (1)" the second
-    ''' time); the restore sends the "*" parameters from it as PPP frames, 39 last, the skipped
-    ''' numbers not at all and 68 and 69 converted from their names.
+    ''' time); the restore sends the "*" parameters from it as PPP frames, 39 last and only from its
+    ''' own row, the skipped numbers not at all and 68 and 69 converted from their names.
     ''' </summary>
     Public Sub U19SBExportAndRestore()
         NewFolder()
@@ -37,6 +37,7 @@ Public Class EepromTests
                          If(nr = 9, "9|EMF mV|-120.5|D|z", nr & "|*Par " & nr & "|" & nr & ".5|D|b")))))).ToArray())
         Dim form = F80EEPROM_U19SB
         Dim file = Path.Combine(folder, "U19-SB_SN000123456.CSV")
+        Dim sent As String() = Nothing
         UserInput.WhileShown(form, Sub()
                                        form.LPath.Text = folder
                                        Check.ClosingDialog(Sub() UserInput.Click(form.EEPROM_READ))
@@ -53,9 +54,16 @@ Public Class EepromTests
                                        UserInput.Click(form.U19SBEEPROMSchreiben)
                                        Check.Equal("08x08000000000" & vbLf, Parameterliste.TBefehlskontrolle.Text.Substring(3))
                                        Check.IsTrue(UserInput.WaitFor(Function() form.LRestoreStatus.Text.StartsWith("complete"), 20), "restore done")
+                                       sent = Commands(form.TMonitor.Text)
+
+                                       Dim no39 = Path.Combine(folder, "no39.CSV")
+                                       IO.File.WriteAllLines(no39, IO.File.ReadAllLines(file).Select(Function(l) l.Replace("*Serial", "Serial")))
+                                       form.TDateiZumSchreibenInsEEPROM.Text = no39
+                                       UserInput.Click(form.U19SBEEPROMSchreiben)
+                                       Check.IsTrue(UserInput.WaitFor(Function() form.LRestoreStatus.Text.StartsWith("complete"), 20), "second restore done")
+                                       Check.IsTrue(Not Commands(form.TMonitor.Text).Any(Function(c) c.StartsWith("39x")), "no 39 without its row")
                                        form.Timer1.Interval = 200
                                    End Sub)
-        Dim sent = Commands(form.TMonitor.Text)
         Check.Equal("39x39000123456", sent.Last())
         Check.IsTrue(sent.Contains("02x02000000250"), "offset in hundredths")
         Check.IsTrue(sent.Contains("68x68250000000"), "68 from its name")
