@@ -127,7 +127,7 @@ Public Class ComAuswahl
             For j As Integer = 0 To Anzahl(0) - 1
                 If InStr(1, PortName(j), nameA(2)) > 0 Then
                     empty = PortName(j).Split(" ")
-                    empty = empty(2).Split("{")
+                    empty = empty(empty.Length - 1).Split("{")
                     nameC = ID(i).Split("{")
                     ' Result is "caption port-token key"; GetPortAndIDNamesList builds the same
                     ' without the key.
@@ -178,7 +178,7 @@ Public Class ComAuswahl
             For j As Integer = 0 To Anzahl(0) - 1
                 If InStr(1, PortName(j), nameA(2)) > 0 Then
                     empty = PortName(j).Split(" ")
-                    empty = empty(2).Split("{")
+                    empty = empty(empty.Length - 1).Split("{")
                     nameC = ID(i).Split("{")
                     ResultList.Add(nameC(0) & " " & empty(0))
                     Anzahl(3) = Anzahl(3) + 1
@@ -272,28 +272,30 @@ Public Class ComAuswahl
                     SerialPortCheck.Parity = IO.Ports.Parity.None ' Parity.None
                     SerialPortCheck.PortName = comView
                     SerialPortCheck.Open()
-                    Dim rcvCheck As String
+                    Dim rcvCheck As String = ""
                     Dim Sendi As Integer = 0
                     Const stellenBeiSNWegwerfen As Integer = 46
                     Dim ausgabe As String = "?"
-                    ' At most 11 reads; a reply needs a ">" and more than 50 characters, else the
-                    ' tag stays "?".
+                    ' At most 11 reads 200 ms apart, collected; a reply needs a ">" and the
+                    ' character 46 places after it, else the tag stays "?".
                     Do
-                        rcvCheck = SerialPortCheck.ReadExisting()
+                        rcvCheck &= SerialPortCheck.ReadExisting()
                         If rcvCheck.IndexOf(">") >= 0 Then
-                            If rcvCheck.Length > 50 Then
-                                ' One character 46 places after ">" is shown; if the reply ends
-                                ' sooner, Substring throws and the entry gets "[x]".
+                            If rcvCheck.Length > rcvCheck.IndexOf(">") + stellenBeiSNWegwerfen Then
+                                ' One character 46 places after ">" is shown.
                                 ausgabe = rcvCheck.Substring(rcvCheck.IndexOf(">") + stellenBeiSNWegwerfen, 1)
                                 Exit Do
                             End If
                         End If
+                        Threading.Thread.Sleep(200)
                         Sendi = Sendi + 1 'Sendi je nach Gerät eventuell erhöhen
                     Loop Until Sendi > 10 'Sendi je nach Gerät eventuell erhöhen
 
                     text = text & " [" & ausgabe & "]"
                     SerialPortCheck.Close()
                 Catch
+                    ' The port is closed again, so that the next entry can be checked.
+                    SerialPortCheck.Close()
                     text = text & " [x]"
                 End Try
                 LBAuswComPort.Items(n) = text
