@@ -54,6 +54,9 @@ Public Class Parameterliste
         numPadPanel.FlowDirection = FlowDirection.LeftToRight
         numPadPanel.WrapContents = False
         numPadPanel.Location = New Point(10, 60)
+        ' The panel takes the size of its one row of keys, so all show and OK and Cancel below stay free.
+        numPadPanel.AutoSize = True
+        numPadPanel.AutoSizeMode = AutoSizeMode.GrowAndShrink
 
         Dim numButtons As New List(Of Button)
 
