@@ -223,7 +223,7 @@ Public Class F81EEPROM_U15Digital230
                 Return True
             End Using
         Catch
-            MessageBox.Show(filePath & " is locked! (Path wrong or opened in Excel?)", "Data was not saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(TEffektiverDateiname.Text & " is locked! (Path wrong or opened in Excel?)", "Data was not saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         End Try
 
@@ -273,7 +273,7 @@ Public Class F81EEPROM_U15Digital230
                 writer.WriteLine("Restore: a=Zuerst / b=Normal /c=Zuletzt / z=Kein Restore")
             End Using
         Catch
-            MessageBox.Show(filePath & " is locked! (Path wrong or opened in Excel?)", "Data was not saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(TEffektiverDateiname.Text & " is locked! (Path wrong or opened in Excel?)", "Data was not saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End Try
         LAnzRestoreParameter.Text = "Number of restore parameters:" & AnzzRestore
@@ -383,6 +383,7 @@ Public Class F81EEPROM_U15Digital230
         Select Case EEpromWriteStateMaschineU15digital230
             Case 1
                 IndexDesBearbeitetenWerts = 0
+                j = 0
                 EEpromWriteStateMaschineU15digital230 = 2
 
             Case 2 'Resore a

@@ -120,7 +120,7 @@ Module M11EmpfangAuswerten_III
         Try
 
             ' Indices not listed send nothing. Any exception, including a Long overflow from a
-            ' very large value, ends the call without a command and without a message.
+            ' very large value, ends the call without a command and shows its message.
             Select Case (IndexDesBearbeitetenWerts)
 
                 Case 2
@@ -217,7 +217,8 @@ Module M11EmpfangAuswerten_III
                     wert_ganz = wert
                     F01Haupt.SendeBefehl("ALAR0", wert_ganz)
             End Select
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, , "Error")
         End Try
     End Sub
 

@@ -60,11 +60,12 @@ Module SettingsModule
             settings.Add("CheckBox_Täglich=" & F04Logging.CheckBox_Täglich.Checked)
 
             settings.Add("EEPROM_PFAD_U19-SB=" & F80EEPROM_U19SB.LPath.Text)
-            ' Rewrites the whole file with one key=value pair per line. Any exception is
-            ' swallowed, so a failed save gives no message.
+            ' Rewrites the whole file with one key=value pair per line. A failed save shows its
+            ' message.
             File.WriteAllLines(configFilePath, settings, System.Text.Encoding.UTF8)
 
         Catch ex As Exception
+            MsgBox("Settings were not saved: " & ex.Message, , "Error")
         End Try
     End Sub
     Public Sub Call_LoadSettings()
