@@ -12,12 +12,12 @@ Public Class F01Haupt
 
 
     ' Startinitialisierungen
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F01Haupt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The default colour is stored before any later step can change LLogging.BackColor.
         M99GV.LoggingGrundstellungsfarbe = LLogging.BackColor
         Call_ShowComMonitor(False)
         Call_LoadSettings()
-        Call_Bildschirm_Einstellen(-1)
+        Call_Bildschirm_Einstellen(neustart_oder_nicht_verbunden_minus1)
         InitializeChart()
 
     End Sub
@@ -55,7 +55,7 @@ Public Class F01Haupt
 
     End Sub
     ' Öffnen der COM-Schnittstelle
-    Private Sub ComPortÖffnen_Click_1(sender As Object, e As EventArgs) Handles ComPortÖffnen.Click
+    Private Sub ComPortÖffnen_Click(sender As Object, e As EventArgs) Handles ComPortÖffnen.Click
         Call_ComPortÖffnen()
     End Sub
 
@@ -64,7 +64,7 @@ Public Class F01Haupt
     ''' </summary>
     Public Sub Call_ComPortÖffnen()
         If SerialPort1.IsOpen Then
-            Call_Bildschirm_Einstellen(-1)
+            Call_Bildschirm_Einstellen(neustart_oder_nicht_verbunden_minus1)
             SerialPort1.Close()
             ComPortÖffnen.Text = "connect"
             Exit Sub
@@ -74,7 +74,7 @@ Public Class F01Haupt
             ComPortÖffnen.Text = "wait..."
             ' Refresh paints "wait..." before Open blocks the UI thread.
             ComPortÖffnen.Refresh()
-            SerialPort1.BaudRate = "9600"
+            SerialPort1.BaudRate = 9600
             SerialPort1.DataBits = 8
             SerialPort1.Parity = Parity.None
 
@@ -91,7 +91,7 @@ Public Class F01Haupt
             End If
             SerialPort1.PortName = Result
             SerialPort1.Open()
-            Call_Bildschirm_Einstellen(0)
+            Call_Bildschirm_Einstellen(verbunden_aber_kein_Level_0)
             ComPortÖffnen.Text = "disconnect"
             ' Set to -1 so that the first index-000 record brings the counter to 0.
             M99GV.BT_Paketzähler = -1
@@ -138,9 +138,9 @@ Public Class F01Haupt
                 ' parse.
                 F99AppStatus.L_DSLänge_OK.Text = F99AppStatus.L_DSLänge_OK.Text + 1
             ElseIf dataset.Length < 53 Then
-                F99AppStatus.LFehlerstatus.Text = "Datensatzlänge zu kurz " & CStr(dataset.Length)
+                F99AppStatus.LFehlerstatus.Text = "Datensatzlänge zu kurz " & dataset.Length
             Else
-                F99AppStatus.LFehlerstatus.Text = "Datensatzlänge zu lang " & CStr(dataset.Length)
+                F99AppStatus.LFehlerstatus.Text = "Datensatzlänge zu lang " & dataset.Length
             End If
         Next
     End Sub
@@ -168,14 +168,14 @@ Public Class F01Haupt
             M99GV.Timer_U15_ist_verbunden = M99GV.Timer_U15_ist_verbunden - 1
             Call_Graph_neuen_messpunkt_Zeichnen()
         End If
-        Call_Verbindung_UbterbrochenAnzeigen()
+        Call_Verbindung_UnterbrochenAnzeigen()
         If M99GV.EEpromReadStateMaschineU15digital230 Then
             F81EEPROM_U15Digital230.Call_StateMaschineU15digital230()
         End If
 
     End Sub
 
-    Public Sub Call_Verbindung_UbterbrochenAnzeigen()
+    Public Sub Call_Verbindung_UnterbrochenAnzeigen()
 
         ' When the countdown reaches zero on an open port, a modal dialog opens. Timer ticks
         ' continue while it is shown, IsFormOpen stops a second copy, and the Else branch closes
@@ -282,7 +282,7 @@ Public Class F01Haupt
     End Sub
 
     Private Sub LRemote_Enable_Click(sender As Object, e As EventArgs) Handles LRemote_Enable.Click
-        F91Num.Ausfüllen(2, "Password", CStr(0), "*"c)  'Datenlänge:  2=dezimal  r= Remote Enable
+        F91Num.Ausfüllen(2, "Password", "0", "*"c)  'Datenlänge:  2=dezimal  r= Remote Enable
         F91Num.ShowDialog()
     End Sub
 
@@ -359,32 +359,30 @@ fertig:
     ''' </summary>
     Public Sub Call_Datensatz_Auswerten(ByVal Epuffer2 As String)
         M99GV.Timer_U15_ist_verbunden = M99GV.Timeoutwartezeit_10sec
-        Dim sub1 As String = Epuffer2.Substring(1, 3)
-        Dim zahl2 As Integer
+        Dim Feld As String = Epuffer2.Substring(1, 3)
+        Dim index As Integer
         Try
-            zahl2 = CInt(sub1)
+            index = CInt(Feld)
             ' Index 000 advances both packet counters, so they count complete record cycles.
-            If zahl2 = 0 Then
+            If index = 0 Then
                 M99GV.BT_Paketzähler = M99GV.BT_Paketzähler + 1
                 M99GV.BT_Paketzähler_EEPROM = M99GV.BT_Paketzähler_EEPROM + 1
             End If
 
         Catch
-            zahl2 = 99
+            index = 99
         End Try
         M99GV.Restorkennzeichen = Epuffer2.Substring(4, 1)
-        sub1 = Epuffer2.Substring(5, 20)
-        Dim sub1a As String = sub1
+        Dim Bezeichnung As String = Epuffer2.Substring(5, 20)
         M99GV.Gerätekennzeichen2 = Epuffer2.Substring(25, 1)
-        sub1 = Epuffer2.Substring(26, 20)
-        Dim sub1b As String = sub1
-        Dim zahl1 As Double
+        Dim Wert_string As String = Epuffer2.Substring(26, 20)
+        Dim wert As Double
         Try
             ' Val reads only the leading numeric part and always uses '.' as the decimal point,
             ' whatever the Windows culture.
-            zahl1 = Val(sub1)
+            wert = Val(Wert_string)
         Catch
-            zahl1 = 0.0
+            wert = 0.0
         End Try
         M99GV.Gerätekennzeichen1 = Epuffer2.Substring(46, 1)
 
@@ -394,59 +392,59 @@ fertig:
             Call_Hintergrundfarbe_einstellen()
             M99GV.Gerätekennzeichen1alt = M99GV.Gerätekennzeichen1
         End If
-        Dim sub1d As String = Epuffer2.Substring(47, 1)
-        Dim sub1c As Integer
+        Dim Formatkennzeichen As String = Epuffer2.Substring(47, 1)
+        Dim ZeilenIndex As Integer
         ' For device "I" the two-digit field is replaced by the record index, and "L" is passed
         ' instead of the flag at position 47.
         If M99GV.Gerätekennzeichen1 = "I" Then
-            sub1c = zahl2
+            ZeilenIndex = index
         ElseIf M99GV.Gerätekennzeichen1 = "A" Or
                 M99GV.Gerätekennzeichen1 = "B" Then    ' Verstärker und Incusense U19SB Signal
-            sub1 = Epuffer2.Substring(48, 2)
+            Feld = Epuffer2.Substring(48, 2)
             Try
-                sub1c = CInt(sub1)
+                ZeilenIndex = CInt(Feld)
             Catch
                 ' A field that does not parse gives 999 for "A"/"B" and 99 for the others.
-                sub1c = 999
+                ZeilenIndex = 999
             End Try
         Else
-            sub1 = Epuffer2.Substring(48, 2)
+            Feld = Epuffer2.Substring(48, 2)
             Try
-                sub1c = CInt(sub1)
+                ZeilenIndex = CInt(Feld)
             Catch
-                sub1c = 99
+                ZeilenIndex = 99
             End Try
         End If
 
 
         LVersion.Text = VersionsNr & M99GV.Gerätekennzeichen1
         If M99GV.Gerätekennzeichen1 = "I" Then
-            EmpfangsdatenAuswerten2_U15_Digital_V10_III(zahl2, zahl1, sub1b)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, "L", M99GV.Restorkennzeichen)  ' LÜftungsgerät
+            EmpfangsdatenAuswerten2_U15_Digital_V10_III(index, wert, Wert_string)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, "L", M99GV.Restorkennzeichen)  ' LÜftungsgerät
         ElseIf M99GV.Gerätekennzeichen1 = "i" Then
-            EmpfangsdatenAuswerten2_U15_Digital_V10_III(zahl2, zahl1, sub1b)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' LÜftungsgerät U19S
+            EmpfangsdatenAuswerten2_U15_Digital_V10_III(index, wert, Wert_string)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' LÜftungsgerät U19S
         ElseIf M99GV.Gerätekennzeichen1 = "P" Then
-            EmpfangsdatenAuswerten2_PPP(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' PIermetrie U22P/U23P/u28P
+            EmpfangsdatenAuswerten2_PPP(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' PIermetrie U22P/U23P/u28P
         ElseIf M99GV.Gerätekennzeichen1 = "U" Then
-            EmpfangsdatenAuswerten2_UUU(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' UuU  Prozessmeter  U72A-U77
+            EmpfangsdatenAuswerten2_UUU(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' UuU  Prozessmeter  U72A-U77
         ElseIf M99GV.Gerätekennzeichen1 = "D" Then
-            EmpfangsdatenAuswerten2_DDD(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' DDD VOC /Hydrocarbon 01xx
+            EmpfangsdatenAuswerten2_DDD(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' DDD VOC /Hydrocarbon 01xx
         ElseIf M99GV.Gerätekennzeichen1 = "E" Then
-            EmpfangsdatenAuswerten2_EEE(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' EeE Hygiene unit U80E
+            EmpfangsdatenAuswerten2_EEE(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' EeE Hygiene unit U80E
         ElseIf M99GV.Gerätekennzeichen1 = "T" Then
-            EmpfangsdatenAuswerten2_EEE(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' Txxx T10
+            EmpfangsdatenAuswerten2_EEE(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' Txxx T10
         ElseIf M99GV.Gerätekennzeichen1 = "A" Then    ' Verstärker und Incusense U19SB Signal
-            EmpfangsdatenAuswerten2_AAA(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)  ' Verstärker U19SB
+            EmpfangsdatenAuswerten2_AAA(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)  ' Verstärker U19SB
         ElseIf M99GV.Gerätekennzeichen1 = "B" Then    ' Verstärker und Incusense U19SB Signal
-            EmpfangsdatenAuswerten2_BBB(zahl2, zahl1, sub1b, sub1a)
-            Call_ParameterListeAnzeigen(zahl2, zahl1, sub1b, sub1a, sub1c, sub1d, M99GV.Restorkennzeichen)   ' Incusense U30SB
+            EmpfangsdatenAuswerten2_BBB(index, wert, Wert_string, Bezeichnung)
+            Call_ParameterListeAnzeigen(index, wert, Wert_string, Bezeichnung, ZeilenIndex, Formatkennzeichen, M99GV.Restorkennzeichen)   ' Incusense U30SB
         Else
             LVersion.Text = VersionsNr & M99GV.Gerätekennzeichen1 & "Error: Gerät unbekannt!"
         End If
