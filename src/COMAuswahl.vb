@@ -9,7 +9,7 @@ Public Class ComAuswahl
     Dim VerbundenesBluetoothGerät() As String
     Private myPort() As String 'Array to hold names of COM Ports'
     Dim IDGekoppeltesBluetoothGerät As String
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ComAuswahl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call_Form_COMAuswahl_Ausfüllen()
     End Sub
     Public Sub Call_Form_COMAuswahl_Ausfüllen()
@@ -76,9 +76,7 @@ Public Class ComAuswahl
         Dim endIndex As Integer = input.IndexOf(endChar)
 
         If startIndex <> -1 AndAlso endIndex <> -1 AndAlso startIndex < endIndex Then
-            Dim length As Integer = endIndex - startIndex + 1
-            Dim extractedText As String = input.Substring(startIndex, length)
-            Return extractedText
+            Return input.Substring(startIndex, endIndex - startIndex + 1)
         End If
 
         Return ""
@@ -116,22 +114,22 @@ Public Class ComAuswahl
         End Try
 
 
-        Dim empty() As String
-        Dim nameA() As String
-        Dim nameC() As String
+        Dim PortToken() As String
+        Dim Schlüssel() As String
+        Dim Caption() As String
         For i As Integer = 0 To Anzahl(1) - 1
-            nameA = ID(i).Split("{")
+            Schlüssel = ID(i).Split("{")
             ' The third "_" piece of the device ID is the key looked up in port entries; fewer
             ' than two underscores throws here, outside the Try.
-            nameA = nameA(1).Split("_")
+            Schlüssel = Schlüssel(1).Split("_")
             For j As Integer = 0 To Anzahl(0) - 1
-                If InStr(1, PortName(j), nameA(2)) > 0 Then
-                    empty = PortName(j).Split(" ")
-                    empty = empty(empty.Length - 1).Split("{")
-                    nameC = ID(i).Split("{")
+                If InStr(1, PortName(j), Schlüssel(2)) > 0 Then
+                    PortToken = PortName(j).Split(" ")
+                    PortToken = PortToken(PortToken.Length - 1).Split("{")
+                    Caption = ID(i).Split("{")
                     ' Result is "caption port-token key"; GetPortAndIDNamesList builds the same
                     ' without the key.
-                    ResultList.Add(nameC(0) & " " & empty(0) & " " & nameA(2))
+                    ResultList.Add(Caption(0) & " " & PortToken(0) & " " & Schlüssel(2))
                     Anzahl(3) = Anzahl(3) + 1
                 End If
             Next
@@ -169,18 +167,18 @@ Public Class ComAuswahl
         End Try
 
 
-        Dim empty() As String
-        Dim nameA() As String
-        Dim nameC() As String
+        Dim PortToken() As String
+        Dim Schlüssel() As String
+        Dim Caption() As String
         For i As Integer = 0 To Anzahl(1) - 1
-            nameA = ID(i).Split("{")
-            nameA = nameA(1).Split("_")
+            Schlüssel = ID(i).Split("{")
+            Schlüssel = Schlüssel(1).Split("_")
             For j As Integer = 0 To Anzahl(0) - 1
-                If InStr(1, PortName(j), nameA(2)) > 0 Then
-                    empty = PortName(j).Split(" ")
-                    empty = empty(empty.Length - 1).Split("{")
-                    nameC = ID(i).Split("{")
-                    ResultList.Add(nameC(0) & " " & empty(0))
+                If InStr(1, PortName(j), Schlüssel(2)) > 0 Then
+                    PortToken = PortName(j).Split(" ")
+                    PortToken = PortToken(PortToken.Length - 1).Split("{")
+                    Caption = ID(i).Split("{")
+                    ResultList.Add(Caption(0) & " " & PortToken(0))
                     Anzahl(3) = Anzahl(3) + 1
                 End If
             Next
@@ -191,7 +189,7 @@ Public Class ComAuswahl
     End Function
 
 
-    Private Sub LUpdate_COM_list_Click(sender As Object, e As EventArgs) Handles LComListe_aktualisieren.Click
+    Private Sub LComListe_aktualisieren_Click(sender As Object, e As EventArgs) Handles LComListe_aktualisieren.Click
         ' The current selection is kept so the rebuilt list can reselect it by exact text.
         Com_Nr = LBAuswComPort.SelectedItem
         Alle_COM_Suchen()
@@ -207,7 +205,6 @@ Public Class ComAuswahl
 
         If index <> -1 Then
             listBox.SelectedIndex = index
-            Dim selectedText As String = listBox.SelectedItem.ToString()
             LSelect_and_close.Visible = True
         Else
             Console.WriteLine("Kein Element mit dem vorgegebenen Text gefunden.")
@@ -267,7 +264,7 @@ Public Class ComAuswahl
                 Try
                     ' Nothing is written to the port; the probe only reads what the instrument
                     ' sends by itself.
-                    SerialPortCheck.BaudRate = CInt("9600")
+                    SerialPortCheck.BaudRate = 9600
                     SerialPortCheck.DataBits = 8
                     SerialPortCheck.Parity = IO.Ports.Parity.None ' Parity.None
                     SerialPortCheck.PortName = comView
