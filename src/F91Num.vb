@@ -169,19 +169,19 @@ Public Class F91Num
         Call_TastendruckAuswerten(Button4.Text)
     End Sub
     Public Sub ETNeuerWert_Click(sender As Object, e As EventArgs) Handles ETNeuerWert.Click
-        Dim p As String = Me.TLNeuerWert.Text.Replace(",", ".")
-        Dim b As Double
+        Dim wertS As String = Me.TLNeuerWert.Text.Replace(",", ".")
+        Dim wert As Double
         Try
-            b = Val(p)
+            wert = Val(wertS)
         Catch ex As Exception
-            b = 0
+            wert = 0
         End Try
 
         'Schutz für den Aufruf von EEPROM- Werten:
         'Als Adresse wird nur ein Komma verwendet 
         If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "*" Then
             M99GV.BT_Paketzähler_EEPROM = -2
-            Call_Passwort_Überprüfen(CInt(b))
+            Call_Passwort_Überprüfen(CInt(wert))
             If M99GV.ZugriffsLevel = 1 Then
                 'Normaler Benutzer:
                 F01Haupt.SendeBefehl("SYSTE", 14)
@@ -197,29 +197,29 @@ Public Class F91Num
                 F01Haupt.SendeBefehl("SYSTE", 16)
             End If
             If Not M99GV.ZugriffsLevel = 0 Then
-                M98Screen.Call_Bildschirm_Einstellen(1)
+                M98Screen.Call_Bildschirm_Einstellen(verbunden_und_ein_Level_1)
             End If
             Me.Close() 'Ausstieg,
             Exit Sub
         End If
         If M99GV.Gerätekennzeichen1 = "P" Then
-            M12EmpfangAuswerten_PPP.ETNeuerWert_EnterPressed_PPP(b)
+            M12EmpfangAuswerten_PPP.ETNeuerWert_EnterPressed_PPP(wert)
         ElseIf M99GV.Gerätekennzeichen1 = "I" Then
-            M11EmpfangAuswerten_III.ETNeuerWert_EnterPressed_U15_Digital_V10_III(b)
+            M11EmpfangAuswerten_III.ETNeuerWert_EnterPressed_U15_Digital_V10_III(wert)
         ElseIf M99GV.Gerätekennzeichen1 = "i" Then
-            M16EmpfangAuswerten_iii.ETNeuerWert_EnterPressedU15_digital_24_V1_0_iii(b, p)
+            M16EmpfangAuswerten_iii.ETNeuerWert_EnterPressedU15_digital_24_V1_0_iii(wert, wertS)
         ElseIf M99GV.Gerätekennzeichen1 = "U" Then
-            M15EmpfangAuswerten_UUU.ETNeuerWert_EnterPressed_UUU(b)
+            M15EmpfangAuswerten_UUU.ETNeuerWert_EnterPressed_UUU(wert)
         ElseIf M99GV.Gerätekennzeichen1 = "D" Then
-            M10EmpfangAuswerten_DDD.ETNeuerWert_EnterPressed_DDD(b)
+            M10EmpfangAuswerten_DDD.ETNeuerWert_EnterPressed_DDD(wert)
         ElseIf M99GV.Gerätekennzeichen1 = "E" Then
             M13EmpfangAuswerten_EEE.ETNeuerWert_EnterPressed_EEE()
         ElseIf M99GV.Gerätekennzeichen1 = "T" Then
-            M14EmpfangAuswerten_TTT.ETNeuerWert_EnterPressed_TTT(b)
+            M14EmpfangAuswerten_TTT.ETNeuerWert_EnterPressed_TTT(wert)
         ElseIf M99GV.Gerätekennzeichen1 = "A" Then
-            M17EmpfangAuswerten_AAA.ETNeuerWert_EnterPressed_AAA(b)
+            M17EmpfangAuswerten_AAA.ETNeuerWert_EnterPressed_AAA(wert)
         ElseIf M99GV.Gerätekennzeichen1 = "B" Then
-            M18EmpfangAuswerten_BBB_Incusense.ETNeuerWert_EnterPressed_BBB(b)
+            M18EmpfangAuswerten_BBB_Incusense.ETNeuerWert_EnterPressed_BBB(wert)
         Else
             MsgBox("Unbekanntes Gerätekennzeichen1 >" & M99GV.Gerätekennzeichen1 & "<", , "Error")
         End If

@@ -6,30 +6,30 @@ Module M17EmpfangAuswerten_AAA
     'Empfang auswerten und beschreiben'____________________________________________________________________________________________________________________
     Public Sub ETNeuerWert_EnterPressed_AAA(wert As Object)
 
-        Dim Al_up_down As Long
-        Dim Index As String
+        Dim Gesendeter_Wert_dez As Long
+        Dim Befehlskennung As String
         ' The command key is "A", the edited index padded to three digits, then "A", so index 7
         ' gives "A007A".
-        Index = "A" + M99GV.IndexDesBearbeitetenWerts.ToString("000") & "A"
+        Befehlskennung = "A" + M99GV.IndexDesBearbeitetenWerts.ToString("000") & "A"
 
         'http://msdn.microsoft.com/de-de/library/s14hww2c(v=vs.80).aspx
         If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "S" Then
-            Al_up_down = CLng(wert)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(wert)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Then
-            Al_up_down = CLng(wert)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(wert)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
             ' The "D" format is sent in thousandths, so 1.25 becomes 1250. CLng rounds to nearest
             ' with ties to even. A wert that can't convert, or a result beyond the Long range,
             ' throws, since there is no Try here.
-            Al_up_down = CLng(wert * 1000)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(wert * 1000)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         Else
             ' Any other format code still sends the command, with this fixed value in place of the
             ' input.
-            Al_up_down = 909090
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = 909090
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         End If
     End Sub
 
@@ -65,7 +65,7 @@ Module M17EmpfangAuswerten_AAA
                         If Wert_string.Trim = "000" Then
                             F01Haupt.Lppm.Text = "---"
                         Else
-                            F01Haupt.Lppm.Text = FormatNumber(CDbl(wert / 10000), 2)
+                            F01Haupt.Lppm.Text = FormatNumber(wert / 10000, 2)
                         End If
                         F01Haupt.LEinheit.Text = "%"
                     End If
@@ -178,38 +178,38 @@ Module M17EmpfangAuswerten_AAA
     'Empfang auswerten und beschreiben'____________________________________________________________________________________________________________________
     Public Sub ETNeuerWert_EnterPressed_EEE()
 
-        Dim Al_up_down As Long
-        Dim Wert_long As Double
+        Dim Gesendeter_Wert_dez As Long
+        Dim Wert As Double
         Try
             ' Text that can't convert to Double, empty text included, is refused for the "L" and
             ' "D" formats, which send it. The conversion follows the current culture's decimal
             ' separator.
-            Wert_long = F91Num.TLNeuerWert.Text
+            Wert = F91Num.TLNeuerWert.Text
         Catch
             If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Or M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
                 MsgBox("Invalid value >" & F91Num.TLNeuerWert.Text & "<", , "Error")
                 Exit Sub
             End If
-            Wert_long = 0
+            Wert = 0
         End Try
-        Dim Index As String
+        Dim Befehlskennung As String
         ' The key is the index as two digits, "D", then the index again, so index 7 gives "07D07".
         ' An index of 100 or more makes both fields longer.
-        Index = M99GV.IndexDesBearbeitetenWerts.ToString("00") & "D" & M99GV.IndexDesBearbeitetenWerts.ToString("00")
+        Befehlskennung = M99GV.IndexDesBearbeitetenWerts.ToString("00") & "D" & M99GV.IndexDesBearbeitetenWerts.ToString("00")
         'https://msdn.microsoft.com/de-de/library/s14hww2c(v=vs.80).aspx
         If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "S" Then
             ' The "S" format ignores the entered text and always sends this fixed value.
-            Al_up_down = 123456
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = 123456
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Then
-            Al_up_down = CLng(Wert_long)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(Wert)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
-            Al_up_down = CLng(Wert_long * 1000)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(Wert * 1000)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         Else
-            Al_up_down = 12345
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = 12345
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
 
         End If
     End Sub
@@ -220,33 +220,33 @@ Module M13EmpfangAuswerten_EEE
     'Empfang auswerten und beschreiben'____________________________________________________________________________________________________________________
     Public Sub ETNeuerWert_EnterPressed_EEE()
 
-        Dim Al_up_down As Long
-        Dim Wert_long As Double
+        Dim Gesendeter_Wert_dez As Long
+        Dim Wert As Double
         Try
-            Wert_long = F91Num.TLNeuerWert.Text
+            Wert = F91Num.TLNeuerWert.Text
         Catch
             If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Or M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
                 MsgBox("Invalid value >" & F91Num.TLNeuerWert.Text & "<", , "Error")
                 Exit Sub
             End If
-            Wert_long = 0
+            Wert = 0
         End Try
-        Dim Index As String
+        Dim Befehlskennung As String
         ' The key is built as in the M17 copy, so index 7 gives "07D07".
-        Index = M99GV.IndexDesBearbeitetenWerts.ToString("00") & "D" & M99GV.IndexDesBearbeitetenWerts.ToString("00")
+        Befehlskennung = M99GV.IndexDesBearbeitetenWerts.ToString("00") & "D" & M99GV.IndexDesBearbeitetenWerts.ToString("00")
         'https://msdn.microsoft.com/de-de/library/s14hww2c(v=vs.80).aspx
         If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "S" Then
-            Al_up_down = 123456
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = 123456
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Then
-            Al_up_down = CLng(Wert_long)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(Wert)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
-            Al_up_down = CLng(Wert_long * 1000)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(Wert * 1000)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         Else
-            Al_up_down = 12345
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = 12345
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
 
         End If
     End Sub
@@ -281,7 +281,7 @@ Module M13EmpfangAuswerten_EEE
                         If Wert_string.Trim = "000" Then
                             F01Haupt.Lppm.Text = "---"
                         Else
-                            F01Haupt.Lppm.Text = FormatNumber(CDbl(wert / 10000), 2)
+                            F01Haupt.Lppm.Text = FormatNumber(wert / 10000, 2)
                         End If
                         F01Haupt.LEinheit.Text = "%"
                     End If
@@ -384,24 +384,24 @@ Module M14EmpfangAuswerten_TTT
 
     Public Sub ETNeuerWert_EnterPressed_TTT(wert As Object)
 
-        Dim Al_up_down As Long
-        Dim Index As String
+        Dim Gesendeter_Wert_dez As Long
+        Dim Befehlskennung As String
         ' Index 7 gives "T007T". The format codes convert wert as in the A variant, with "D" sent
         ' in thousandths.
-        Index = "T" + M99GV.IndexDesBearbeitetenWerts.ToString("000") & "T"
+        Befehlskennung = "T" + M99GV.IndexDesBearbeitetenWerts.ToString("000") & "T"
         'https://msdn.microsoft.com/de-de/library/s14hww2c(v=vs.80).aspx
         If M99GV.FormatkennzeichnenDesBearbeitetenWertes = "S" Then
-            Al_up_down = CLng(wert)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(wert)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "L" Then
-            Al_up_down = CLng(wert)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(wert)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         ElseIf M99GV.FormatkennzeichnenDesBearbeitetenWertes = "D" Then
-            Al_up_down = CLng(wert * 1000)
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = CLng(wert * 1000)
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         Else
-            Al_up_down = 909090
-            F01Haupt.SendeBefehl(Index, Al_up_down)
+            Gesendeter_Wert_dez = 909090
+            F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
         End If
     End Sub
 

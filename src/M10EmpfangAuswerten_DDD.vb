@@ -127,7 +127,6 @@ Module M10EmpfangAuswerten_DDD
 
                 End If
                 AktO2Wert = wert
-                Dim RestModul20 As Double = AnzParPakete Mod 200
 
             Case 1
                 If Wert_string.Trim() = "000" Then
@@ -260,22 +259,22 @@ Module M10EmpfangAuswerten_DDD
     ''' </summary>
     Sub ETNeuerWert_EnterPressed_DDD(wert As Double)
 
-        Dim sngWert As Long
-        Dim s As String
+        Dim Gesendeter_Wert_dez As Long
+        Dim Befehlskennung As String
         ' Index 7 gives the command "07D07".
-        s = IndexDesBearbeitetenWerts.ToString("00") & "D" & IndexDesBearbeitetenWerts.ToString("00")
+        Befehlskennung = IndexDesBearbeitetenWerts.ToString("00") & "D" & IndexDesBearbeitetenWerts.ToString("00")
         If FormatkennzeichnenDesBearbeitetenWertes = "S" Then
-            sngWert = 123456
+            Gesendeter_Wert_dez = 123456
         ElseIf FormatkennzeichnenDesBearbeitetenWertes = "L" Then
-            sngWert = wert
+            Gesendeter_Wert_dez = wert
         ElseIf FormatkennzeichnenDesBearbeitetenWertes = "D" Then
             ' "D" values are sent as thousandths, so 2.5 becomes 2500. The conversion to Long
             ' rounds to a whole number and throws OverflowException outside the Long range.
-            sngWert = 1000 * wert
+            Gesendeter_Wert_dez = 1000 * wert
         Else
-            sngWert = 12345
+            Gesendeter_Wert_dez = 12345
         End If
-        F01Haupt.SendeBefehl(s, sngWert)
+        F01Haupt.SendeBefehl(Befehlskennung, Gesendeter_Wert_dez)
 
     End Sub
 

@@ -184,7 +184,7 @@ Module M12EmpfangAuswerten_PPP
         'Dieser Wert wird nun zum Meßumformer geschickt
 
 
-        Dim Prameter As Int64
+        Dim Parameter As Int64
 
 
         ' Each command name repeats the two digit index around "x". An index without a Case sends
@@ -194,274 +194,271 @@ Module M12EmpfangAuswerten_PPP
             Case 2  'Offset
                 ' Assigning the Double to the Int64 rounds to a whole number, so the device gets
                 ' fixed point values: offset 1.25 becomes 125, factor 0.98 becomes 980.
-                Prameter = wert * 100
-                F01Haupt.SendeBefehl("02x02", Prameter)
+                Parameter = wert * 100
+                F01Haupt.SendeBefehl("02x02", Parameter)
 
             Case 3 'Faktor
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("03x03", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("03x03", Parameter)
 
             Case 4 'minimum Grenzwert
                 ' In ppm or EMF direct mode the limit is sent as is. Otherwise it is sent in
                 ' thousandths, e.g. 1.5 becomes 1500.
                 If AnzeigeInPPm = True Or Flag_EMK_Direkt Then
-                    Prameter = wert
+                    Parameter = wert
                 Else
-                    Prameter = wert * 1000
+                    Parameter = wert * 1000
                 End If
-                F01Haupt.SendeBefehl("04x04", Prameter)
+                F01Haupt.SendeBefehl("04x04", Parameter)
 
             Case 5 'maximum Grenzwert
                 If AnzeigeInPPm = True Or Flag_EMK_Direkt Then
-                    Prameter = wert
+                    Parameter = wert
                 Else
-                    Prameter = wert * 1000
+                    Parameter = wert * 1000
                 End If
-                F01Haupt.SendeBefehl("05x05", Prameter)
+                F01Haupt.SendeBefehl("05x05", Parameter)
 
             Case 6 'Hysteresezeit
                 If AnzeigeInPPm = True Or Flag_EMK_Direkt Then
-                    Prameter = wert
+                    Parameter = wert
                 Else
-                    Prameter = wert * 1000
+                    Parameter = wert * 1000
                 End If
-                F01Haupt.SendeBefehl("06x06", Prameter)
+                F01Haupt.SendeBefehl("06x06", Parameter)
 
             Case 8 ' grenzwerte in EMK
-                Prameter = wert
-                F01Haupt.SendeBefehl("08x08", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("08x08", Parameter)
 
             Case 12 'grenzwerte schalten ein
                 ' Only ppm mode decides the scaling here; EMF direct mode has no effect on it.
                 If AnzeigeInPPm = True Then
-                    Prameter = wert
+                    Parameter = wert
                 Else
-                    Prameter = wert * 1000
+                    Parameter = wert * 1000
                 End If
-                F01Haupt.SendeBefehl("12x12", Prameter)
+                F01Haupt.SendeBefehl("12x12", Parameter)
 
             Case 13 'grenzwerte schalten aus
                 If AnzeigeInPPm = True Then
-                    Prameter = wert
+                    Parameter = wert
                 Else
-                    Prameter = wert * 1000
+                    Parameter = wert * 1000
                 End If
-                F01Haupt.SendeBefehl("13x13", Prameter)
+                F01Haupt.SendeBefehl("13x13", Parameter)
 
             Case 14 'hysterese
                 ' In EMF direct mode the hysteresis is always sent in thousandths. Otherwise it
                 ' follows the same ppm rule as the limits.
                 If Flag_EMK_Direkt = False Then
                     If AnzeigeInPPm = True Or Flag_EMK_Direkt Then
-                        Prameter = wert
+                        Parameter = wert
                     Else
-                        Prameter = wert * 1000
+                        Parameter = wert * 1000
                     End If
                 Else
-                    Prameter = wert * 1000
+                    Parameter = wert * 1000
                 End If
-                F01Haupt.SendeBefehl("14x14", Prameter)
+                F01Haupt.SendeBefehl("14x14", Parameter)
 
             Case 17 'Acetyleen Offset
                 ' Scaled by one million: 0.0025 becomes 2500. Values above about 9.2e12 overflow
                 ' the Int64 and throw.
-                Prameter = wert * 1000000
-                F01Haupt.SendeBefehl("17x17", Prameter)
+                Parameter = wert * 1000000
+                F01Haupt.SendeBefehl("17x17", Parameter)
 
             Case 18 'Acetyleen Grenzwert 1
-                Prameter = wert * 1000000
-                F01Haupt.SendeBefehl("18x18", Prameter)
+                Parameter = wert * 1000000
+                F01Haupt.SendeBefehl("18x18", Parameter)
 
             Case 19 'Acetyleen Grenzwert 2
-                Prameter = wert * 1000000
-                F01Haupt.SendeBefehl("19x19", Prameter)
+                Parameter = wert * 1000000
+                F01Haupt.SendeBefehl("19x19", Parameter)
 
 
             Case 25
                 'Drucklev
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("25x25", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("25x25", Parameter)
             Case 26
                 'Monat
-                Prameter = wert
-                F01Haupt.SendeBefehl("26x26", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("26x26", Parameter)
             Case 27
                 'Tag
-                Prameter = wert
-                F01Haupt.SendeBefehl("27x27", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("27x27", Parameter)
             Case 28
                 'jahr
-                Prameter = wert
-                F01Haupt.SendeBefehl("28x28", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("28x28", Parameter)
             Case 29
                 'Stunde
-                Prameter = wert
-                F01Haupt.SendeBefehl("29x29", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("29x29", Parameter)
             Case 30
                 'Minute
-                Prameter = wert
-                F01Haupt.SendeBefehl("30x30", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("30x30", Parameter)
 
             Case 39
                 'Darstellung 4stellig bei Proz
-                Prameter = wert
-                F01Haupt.SendeBefehl("39x39", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("39x39", Parameter)
 
             Case 43
                 'Laenge Saugschlauch
-                Prameter = wert
-                F01Haupt.SendeBefehl("43x43", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("43x43", Parameter)
 
             Case 44
                 'Rohrakt
-                Prameter = wert
-                F01Haupt.SendeBefehl("44x44", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("44x44", Parameter)
 
 
             Case 51
                 'offset analog channel 1
-                Prameter = wert
-                F01Haupt.SendeBefehl("51x51", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("51x51", Parameter)
 
             Case 52
                 'Delay analog channel 1
-                Prameter = wert
-                F01Haupt.SendeBefehl("52x52", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("52x52", Parameter)
 
             Case 53
                 'offset analog channel 2
-                Prameter = wert
-                F01Haupt.SendeBefehl("53x53", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("53x53", Parameter)
 
             Case 54
                 'Delay analog channel 2
-                Prameter = wert
-                F01Haupt.SendeBefehl("54x54", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("54x54", Parameter)
 
             Case 57
                 'Hysterese in mV direkt
-                Prameter = wert
-                F01Haupt.SendeBefehl("57x57", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("57x57", Parameter)
 
 
             Case 58
                 'Sensor Sensitivity
-                Prameter = wert
-                ' The command receives wert times 1000 rounded, e.g. 2.5 becomes 2500, not
-                ' Prameter.
+                ' The command receives wert times 1000 rounded, e.g. 2.5 becomes 2500.
                 F01Haupt.SendeBefehl("58x58", CLng(wert * 1000))
 
             Case 59
                 'Sensor Zero
-                Prameter = wert
                 F01Haupt.SendeBefehl("59x59", CLng(wert * 1000))
 
             Case 60
                 'Hoehe Berg
-                Prameter = wert
-                F01Haupt.SendeBefehl("60x60", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("60x60", Parameter)
 
 
             Case 61
                 'Fotozellen Geschlossen Mittelwert
                 'EntryAfterReset Time
-                Prameter = wert
-                F01Haupt.SendeBefehl("61x61", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("61x61", Parameter)
 
             Case 62
                 'Spannung korrekt
                 'Air low limit
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("62x62", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("62x62", Parameter)
 
             Case 63
                 'Air high Limit
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("63x63", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("63x63", Parameter)
 
             Case 64
                 'Spannung kurzschluss
                 'Driver 3 holding current
-                Prameter = wert
-                F01Haupt.SendeBefehl("64x64", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("64x64", Parameter)
 
             Case 65
                 'First Start Speed
-                Prameter = wert
-                F01Haupt.SendeBefehl("65x65", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("65x65", Parameter)
 
             Case 66
                 'Count Steps
-                Prameter = wert
-                F01Haupt.SendeBefehl("66x66", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("66x66", Parameter)
 
             Case 67
                 'BemasungsL-Over-EIngangsspannung
-                Prameter = wert
-                F01Haupt.SendeBefehl("67x67", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("67x67", Parameter)
 
             Case 68
                 'Korrekturwert 100 % 20mA
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("68x68", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("68x68", Parameter)
 
             Case 69
                 'Korrekturwert 0% 4mA
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("69x69", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("69x69", Parameter)
 
             Case 77
                 'Calibration in CO TYP: GCD200CO
 
-                Prameter = wert
-                F01Haupt.SendeBefehl("77x77", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("77x77", Parameter)
 
             Case 81
                 'MinimunFarbenDruck
-                Prameter = wert
-                F01Haupt.SendeBefehl("81x81", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("81x81", Parameter)
 
             Case 82
                 'MaximumFarbenDruck
-                Prameter = wert
-                F01Haupt.SendeBefehl("82x82", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("82x82", Parameter)
 
             Case 84
                 'Q10p_Low_Limit_C30p
-                Prameter = wert
-                F01Haupt.SendeBefehl("84x84", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("84x84", Parameter)
 
 
             Case 85
                 'Low Level Boiler off
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("85x85", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("85x85", Parameter)
 
             Case 86
                 'High Level Boiler On
-                Prameter = wert * 1000
-                F01Haupt.SendeBefehl("86x86", Prameter)
+                Parameter = wert * 1000
+                F01Haupt.SendeBefehl("86x86", Parameter)
 
             Case 89
                 'maximum air pressure
-                Prameter = wert
-                F01Haupt.SendeBefehl("89x89", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("89x89", Parameter)
 
             Case 91
                 'feuermittel_index_ok
-                Prameter = wert
-                F01Haupt.SendeBefehl("91x91", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("91x91", Parameter)
 
             Case 92
                 'feuermittel_menge_l_1h_Hund
-                Prameter = wert
-                F01Haupt.SendeBefehl("92x92", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("92x92", Parameter)
 
 
             Case 95
                 'brennerstufen_Selektion
-                Prameter = wert
-                F01Haupt.SendeBefehl("95x95", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("95x95", Parameter)
 
             ' These indices send nothing from this routine.
             Case 40, 41, 42, 21, 22, 31, 32, 73, 44   'Spezialbefehl, wird separat gesendet
@@ -478,8 +475,8 @@ Module M12EmpfangAuswerten_PPP
 
             Case 98
 
-                Prameter = wert
-                F01Haupt.SendeBefehl("98x98", Prameter)
+                Parameter = wert
+                F01Haupt.SendeBefehl("98x98", Parameter)
 
 
         End Select

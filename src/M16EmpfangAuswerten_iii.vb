@@ -99,23 +99,23 @@ Module M16EmpfangAuswerten_iii
             Case 54 'IP Adresse
                 ' FormatiereIP returns "-" after it has already shown its message box, so nothing
                 ' is sent for an invalid address.
-                Dim CP As String = FormatiereIP(wertS)
-                If CP = "-" Then
+                Dim IPAdresse As String = FormatiereIP(wertS)
+                If IPAdresse = "-" Then
                     Exit Sub
                 End If
-                SendeBefehl_IPAdr("ip", CP)
+                SendeBefehl_IPAdr("ip", IPAdresse)
             Case 55 'IP Adresse
-                Dim CP As String = FormatiereIP(wertS)
-                If CP = "-" Then
+                Dim IPAdresse As String = FormatiereIP(wertS)
+                If IPAdresse = "-" Then
                     Exit Sub
                 End If
-                SendeBefehl_IPAdr("sm", CP)
+                SendeBefehl_IPAdr("sm", IPAdresse)
             Case 56 'IP Adresse
-                Dim CP As String = FormatiereIP(wertS)
-                If CP = "-" Then
+                Dim IPAdresse As String = FormatiereIP(wertS)
+                If IPAdresse = "-" Then
                     Exit Sub
                 End If
-                SendeBefehl_IPAdr("ga", CP)
+                SendeBefehl_IPAdr("ga", IPAdresse)
             Case 59 'Lizenz löschen
                 ' This always sends 0; the entered value is not used.
                 wertL = 0
@@ -160,27 +160,27 @@ Module M16EmpfangAuswerten_iii
         'Auffüllen eines Strings mit den
         'Nutzdaten für die binäre Datenübertragung
         '--------------------------------------
-        BefehlsNummer = BefehlsNummer + 1
+        Befehlsnummer = Befehlsnummer + 1
         ' The counter runs from 1 to 999 and then restarts at 0, so the prefix always has three
         ' digits.
-        If BefehlsNummer > 999 Then
-            BefehlsNummer = 0
+        If Befehlsnummer > 999 Then
+            Befehlsnummer = 0
         End If
-        Dim SBefehlLy As String = BefehlsNummer.ToString("000") & Befehl & SWert & Chr(11)
-        F01Haupt.SerialPort1.Write(SBefehlLy)
+        Dim BefehlSatz As String = Befehlsnummer.ToString("000") & Befehl & SWert & Chr(11)
+        F01Haupt.SerialPort1.Write(BefehlSatz)
         ' The frame is listed in the monitor only while the monitor is open and writing is not
         ' paused.
         If ComWritePause = False And F06ComMonitor.Visible = True Then
-            F06ComMonitor.Call_ListComWrite(SBefehlLy)
+            F06ComMonitor.Call_ListComWrite(BefehlSatz)
         End If
     End Sub 'SendeBefehl
 
     Public Function FormatiereIP(A As String) As String
         Try
-            Dim AL As Integer
-            Dim AP As Integer
-            Dim AQ As Integer
-            Dim AR As Integer
+            Dim Teil1 As Integer
+            Dim Teil2 As Integer
+            Dim Teil3 As Integer
+            Dim Teil4 As Integer
             Dim Position1BP As Integer
             Dim Position2BP As Integer
             Dim Position3BP As Integer
@@ -197,32 +197,32 @@ Module M16EmpfangAuswerten_iii
 
             ' CInt accepts a sign, so a negative part reaches the range check and is rejected
             ' there.
-            AL = CInt(A.Substring(0, Position1BP))
-            If AL < 0 Or AL > 255 Then
+            Teil1 = CInt(A.Substring(0, Position1BP))
+            If Teil1 < 0 Or Teil1 > 255 Then
                 MsgBox("Invalid address, 0 to 255")
                 Return "-"
             End If
 
-            AP = CInt(A.Substring(Position1BP + 1, Position2BP - Position1BP - 1))
-            If AP < 0 Or AP > 255 Then
+            Teil2 = CInt(A.Substring(Position1BP + 1, Position2BP - Position1BP - 1))
+            If Teil2 < 0 Or Teil2 > 255 Then
                 MsgBox("Invalid address, 0 to 255")
                 Return "-"
             End If
 
-            AQ = CInt(A.Substring(Position2BP + 1, Position3BP - Position2BP - 1))
-            If AQ < 0 Or AQ > 255 Then
+            Teil3 = CInt(A.Substring(Position2BP + 1, Position3BP - Position2BP - 1))
+            If Teil3 < 0 Or Teil3 > 255 Then
                 MsgBox("Invalid address, 0 to 255")
                 Return "-"
             End If
 
-            AR = CInt(A.Substring(Position3BP + 1))
-            If AR < 0 Or AR > 255 Then
+            Teil4 = CInt(A.Substring(Position3BP + 1))
+            If Teil4 < 0 Or Teil4 > 255 Then
                 MsgBox("Invalid address, 0 to 255")
                 Return "-"
             End If
             'Formatieren
 
-            Return AL.ToString("000") & AP.ToString("000") & AQ.ToString("000") & AR.ToString("000")
+            Return Teil1.ToString("000") & Teil2.ToString("000") & Teil3.ToString("000") & Teil4.ToString("000")
         Catch
             MsgBox("Invalid address 000.000.000.000")
             Return "-"

@@ -58,10 +58,9 @@ Module M18EmpfangAuswerten_BBB_Incusense
 
         ' Static locals keep the last heater, index 17 and index 217 values between calls. The
         ' status block below can therefore combine values that arrived in separate calls.
-        Static Eingangs_Value_21 As Short
-        Static Eingangs_Value_20 As Short
+        Static Eingangs_Value_17 As Short
+        Static Eingangs_Value_15 As Short
         Static Eingangs_Value_217 As Short
-        Dim Paketzaehler As Double
 
         ' Alle über "normale" Valueparameter kommenden  Empfangsdaten 
         ' auswerten. Access and analyze all incoming batches
@@ -112,7 +111,6 @@ Module M18EmpfangAuswerten_BBB_Incusense
 
                 ' The unscaled value is stored, also when the display shows percent or log.
                 AktO2Wert = wert ' for messwert ausgabe in Kennlinie
-                Paketzaehler = AnzParPakete Mod 200
 
             Case 1 ' "Temperatur Sensor"
 
@@ -218,11 +216,11 @@ Module M18EmpfangAuswerten_BBB_Incusense
 
                 ' CShort rounds to the nearest integer and throws OverflowException outside -32768
                 ' to 32767.
-                Eingangs_Value_20 = CShort(wert)
+                Eingangs_Value_15 = CShort(wert)
 
             Case 17
 
-                Eingangs_Value_21 = CShort(wert)
+                Eingangs_Value_17 = CShort(wert)
 
             Case 217 ' Sensor betriebsbereit 
 
@@ -246,8 +244,8 @@ Module M18EmpfangAuswerten_BBB_Incusense
         ' LabelSensorReady text and colour set under index 217 in the same call. The Static values
         ' start at 0, so before index 15 arrives the test is already true and the label shows
         ' "Initialize heater".
-        If Eingangs_Value_21 = 1 Or Eingangs_Value_20 <> -1 Then
-            Select Case Eingangs_Value_20
+        If Eingangs_Value_17 = 1 Or Eingangs_Value_15 <> -1 Then
+            Select Case Eingangs_Value_15
                 Case -1
                     F01Haupt.LLedSensorReady.ForeColor = Drawing.Color.Red
                     F01Haupt.LabelSensorReady.Text = "Heater is off"
@@ -262,7 +260,7 @@ Module M18EmpfangAuswerten_BBB_Incusense
                     F01Haupt.LabelSensorReady.Text = "Sensor ready"
                 Case Else
                     F01Haupt.LLedSensorReady.ForeColor = Drawing.Color.Red
-                    F01Haupt.LabelSensorReady.Text = "Unknown status (" & Eingangs_Value_20 & ")"
+                    F01Haupt.LabelSensorReady.Text = "Unknown status (" & Eingangs_Value_15 & ")"
 
             End Select
 
