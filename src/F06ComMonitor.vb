@@ -62,7 +62,6 @@ Public Class F06ComMonitor
     Private Sub Call_CopyToClipboard(lView As ListView)
         Dim lbData As String = ""
         For x As Integer = 0 To lView.Items.Count - 1
-            Dim box As String = lView.Items(x).SubItems.Item(0).Text
             ' Each row becomes data, TAB, time, CR+LF.
             lbData = lbData & lView.Items(x).SubItems.Item(0).Text & vbTab & lView.Items(x).SubItems.Item(1).Text & vbCrLf
         Next

@@ -14,7 +14,7 @@ Public Class F80EEPROM_U19SB
     Private Sekunden_BisZumSchreiben As Integer
     Private RecNr As Integer
 
-    Private Startzeit_Aray() As Date = Enumerable.Repeat(Date.Today.Add(New TimeSpan(23, 59, 0)), 366).ToArray()
+    Private Startzeit_Array() As Date = Enumerable.Repeat(Date.Today.Add(New TimeSpan(23, 59, 0)), 366).ToArray()
     Private Endezeit_Array() As Date = Enumerable.Repeat(Date.Today.Add(New TimeSpan(23, 59, 0)), 366).ToArray()
 
     Private IndexLogTage As Integer
@@ -144,14 +144,14 @@ Public Class F80EEPROM_U19SB
             F01Haupt.Timer1.Enabled = False ' Timer (Msg-senden/empfangen) ausschalten
             ' Column 2 of row 7 decides Flag_EMK_Direkt (zero or not). It is sent as parameter 8
             ' before the timed pass starts.
-            Dim nopNr As Long = Double.Parse(EEPROMArrayU19(2, 7))
-            If nopNr = 0 Then
+            Dim WertEMKDirekt As Long = Double.Parse(EEPROMArrayU19(2, 7))
+            If WertEMKDirekt = 0 Then
                 Flag_EMK_Direkt = False
             Else
                 Flag_EMK_Direkt = True
             End If
             IndexDesBearbeitetenWerts = 8
-            ETNeuerWert_EnterPressed_PPP(nopNr)
+            ETNeuerWert_EnterPressed_PPP(WertEMKDirekt)
             ' Restarts the pass at row 0. Timer1_Tick ends it once Index_array passes 99.
             Index_array = 0
             Timer1.Enabled = True
@@ -223,10 +223,8 @@ Public Class F80EEPROM_U19SB
     End Sub
 
     Private Sub LExplorerÖffnen_Click(sender As Object, e As EventArgs) Handles LExplorerÖffnen.Click
-        ' Pfad zum Ordner
-        Dim ordnerPfad As String = LPath.Text
         ' Pfad an den Explorer übergeben und starten
-        Process.Start("explorer.exe", ordnerPfad)
+        Process.Start("explorer.exe", LPath.Text)
     End Sub
 
     ''' <summary>

@@ -9,7 +9,7 @@ Public Class F81EEPROM_U15Digital230
     Dim fileName As String
     Dim Sekunden_BisZumSchreiben As Integer
     Dim RecNr As Integer
-    Dim Startzeit_Aray() As Date = Enumerable.Repeat(Date.Today.Add(New TimeSpan(23, 59, 0)), 366).ToArray()
+    Dim Startzeit_Array() As Date = Enumerable.Repeat(Date.Today.Add(New TimeSpan(23, 59, 0)), 366).ToArray()
     Dim Endezeit_Array() As Date = Enumerable.Repeat(Date.Today.Add(New TimeSpan(23, 59, 0)), 366).ToArray()
     Dim IndexLogTage As Integer
     Dim wartezeitTS As TimeSpan
@@ -17,7 +17,7 @@ Public Class F81EEPROM_U15Digital230
     Dim SN As Integer
     Dim aktPGr As Long 'Aktueller Parametergruppe U15Digital230 Nachrichten schreiben
 
-    Private Sub F80EEPROM_U15Digital230_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F81EEPROM_U15Digital230_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call Call_seriennummer_suchen(Parameterliste.ParListe)
         ' D9 pads to nine digits: serial 123456 gives "U15Digital230_SN000123456.CSV".
         TFilename1.Text = "U15Digital230_SN" & SN.ToString("D9") & ".CSV"
@@ -359,7 +359,7 @@ Public Class F81EEPROM_U15Digital230
         Dim Index As Long = 1
         Dim effektiverPfad As String = filePath
         While File.Exists(effektiverPfad)
-            effektiverPfad = Path.Combine(Path.GetDirectoryName(filePath), Path.GetFileNameWithoutExtension(filePath) & " (" & CStr(Index) & ")" & Path.GetExtension(filePath))
+            effektiverPfad = Path.Combine(Path.GetDirectoryName(filePath), Path.GetFileNameWithoutExtension(filePath) & " (" & Index & ")" & Path.GetExtension(filePath))
             Index = Index + 1
         End While
 
@@ -372,9 +372,7 @@ Public Class F81EEPROM_U15Digital230
     End Sub
 
     Private Sub LExplorerÖffnen_Click(sender As Object, e As EventArgs) Handles LExplorerÖffnen.Click
-        Dim pfad As String
-        pfad = LPath.Text
-        System.Diagnostics.Process.Start("explorer.exe", pfad)
+        System.Diagnostics.Process.Start("explorer.exe", LPath.Text)
     End Sub
 
     Private Sub Timer1_WriteU15digital230_Tick(sender As Object, e As EventArgs) Handles Timer1_Write_U15Digital230.Tick

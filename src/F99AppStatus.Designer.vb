@@ -30,7 +30,7 @@ Partial Class F99AppStatus
         Me.L_Level = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.TLogPath = New System.Windows.Forms.TextBox()
+        Me.TAppPath = New System.Windows.Forms.TextBox()
         Me.TLogdatei_Path = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.RichTextBox1 = New System.Windows.Forms.RichTextBox()
@@ -126,12 +126,12 @@ Partial Class F99AppStatus
         Me.Label6.Text = "App-Path"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'TLogPath
+        'TAppPath
         '
-        Me.TLogPath.Location = New System.Drawing.Point(64, 408)
-        Me.TLogPath.Name = "TLogPath"
-        Me.TLogPath.Size = New System.Drawing.Size(728, 20)
-        Me.TLogPath.TabIndex = 9
+        Me.TAppPath.Location = New System.Drawing.Point(64, 408)
+        Me.TAppPath.Name = "TAppPath"
+        Me.TAppPath.Size = New System.Drawing.Size(728, 20)
+        Me.TAppPath.TabIndex = 9
         '
         'TLogdatei_Path
         '
@@ -191,7 +191,7 @@ Partial Class F99AppStatus
         Me.Controls.Add(Me.RichTextBox1)
         Me.Controls.Add(Me.TLogdatei_Path)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.TLogPath)
+        Me.Controls.Add(Me.TAppPath)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.L_Level)
         Me.Controls.Add(Me.Label4)
@@ -215,7 +215,7 @@ Partial Class F99AppStatus
     Friend WithEvents L_Level As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents TLogPath As System.Windows.Forms.TextBox
+    Friend WithEvents TAppPath As System.Windows.Forms.TextBox
     Friend WithEvents TLogdatei_Path As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox

@@ -10,9 +10,8 @@ Public Class F99AppStatus
     ''' <summary>
     ''' Both paths are read only on load; later changes appear after reopening.
     ''' </summary>
-    Private Sub Fehlerstatus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Despite its name, TLogPath shows the application folder, matching its App-Path label.
-        TLogPath.Text = Application.StartupPath
+    Private Sub F99AppStatus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TAppPath.Text = Application.StartupPath
         TLogdatei_Path.Text = M99GV.Logdatei_Path
     End Sub
 
@@ -24,7 +23,7 @@ Public Class F99AppStatus
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TLogdatei_Path.TextChanged
+    Private Sub TLogdatei_Path_TextChanged(sender As Object, e As EventArgs) Handles TLogdatei_Path.TextChanged
 
     End Sub
 End Class

@@ -11,8 +11,6 @@ Public Class Parameterliste
 
     'Parameterliste - Parameter onclick *******************************************************************************************************************
     Private Sub ParListe_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles ParListe.CellDoubleClick, ParListe.CellContentClick
-        Dim x_Zeile As Integer = e.RowIndex
-        Dim y_Spalte As Integer = e.ColumnIndex
         ' Header clicks arrive with RowIndex -1 and have no row to read.
         If e.RowIndex < 0 Then Exit Sub
 
